@@ -162,8 +162,7 @@ Public Class CLS_SemanaDiasDAL
 
         Try
 
-            ' ConnectionString is not passed here.
-            Return Functions.InsertinBook(BookName, GetListValues(ObjInfo), Nothing)
+            Return Functions.InsertinBook(BookName, GetListValues(ObjInfo), ConnectionString)
 
         Catch ex As Exception
             Throw New Exception(String.Format("Error en CLS_SemanaDiasDAL.Insert: {0}", ex.Message))
@@ -175,7 +174,7 @@ Public Class CLS_SemanaDiasDAL
 
         Try
 
-            Return Functions.UpdateinBook(BookName, GetListValues(ObjInfo), Nothing, ObjInfo.Id)
+            Return Functions.UpdateinBook(BookName, GetListValues(ObjInfo), ConnectionString, ObjInfo.Id)
 
         Catch ex As Exception
             Throw New Exception(String.Format("Error en CLS_SemanaDiasDAL.Update: {0}", ex.Message))

@@ -240,7 +240,7 @@ Public Class UnitProjectXtraUserControl
     Public Function GetSQLExpressConnectionInfo() As Boolean
         Me.ServerTextEdit.Text = ".\SQLEXPRESS"
         Me.UserNameTextEdit.Text = "sa"
-        Me.PassDatabaseTextEdit.Text = "<SA_PASSWORD>"
+        Me.PasswordTextEdit.Text = "<SA_PASSWORD>"
         Return True
     End Function
 
@@ -433,7 +433,7 @@ Public Class UnitProjectXtraUserControl
     End Function
 
     Function CreateProject() As Boolean
-        Dim objProject As New LORVAVEX.MINETRA.Chk_Net.BusinessLayer.CLS_Project
+        Dim objProject As New LORVAVEX.MINETRA.CoreFoundation.Chk_Net.BusinessLayer.CLS_Project
         If ValidateActualConfiguration() Then
             ProjectInfo = GetProjectConfigurationObject()
             Using xFrmProgress = New xFrmProgress(objProject.ProgressTable)
@@ -485,7 +485,7 @@ Public Class UnitProjectXtraUserControl
     End Sub
 
     Function UnifyProject(ByVal SourceProjectInfo As CLS_ProjectInfo) As Integer
-        Dim objProject As New LORVAVEX.MINETRA.Chk_Net.BusinessLayer.CLS_Project
+        Dim objProject As New LORVAVEX.MINETRA.CoreFoundation.Chk_Net.BusinessLayer.CLS_Project
         Dim Counter As Integer = 0
         If ValidateActualConfiguration() Then
             Using xFrmProgress = New xFrmProgress(objProject.ProgressTable)
