@@ -444,6 +444,7 @@ Public Class UnitProjectXtraUserControl
                 xFrmProgress.Close()
             End Using
 
+            AskZalrevikSerialKey()
             If String.Compare(Me.ServerTextEdit.Text.Trim, "www.satellite-host.example", True) = 0 OrElse String.Compare(Me.ServerTextEdit.Text.Trim, "203.0.113.36", True) = 0 Then
                 Me.LicenseServiceProxy.RegisterSatellite(ProjectInfo.Id, "Zalrevik")
                 If Not String.IsNullOrEmpty(Me.ZalrevikSerialKey) Then
