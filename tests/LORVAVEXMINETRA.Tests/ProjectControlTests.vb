@@ -87,7 +87,8 @@ Public Class ProjectControlTests
         Unit.ProjectInfo = Db.NewProject()
         Unit.LicenseServiceProxy.Address = "http://localhost:1/"
         StringAssert.StartsWith("No fue posible comunicarse con el servicio de licencias", Assert.Throws(Of Exception)(Sub() Unit.CreateProject()).Message)
-        Assert.AreEqual(0, Db.Count("INFORMATION_SCHEMA.SCHEMATA WHERE SCHEMA_NAME = 'tst_new'"))
+        Assert.AreEqual(0, SqlHelper.ExecuteScalar("SELECT COUNT(*) FROM INFORMATION_SCHEMA.SCHEMATA WHERE SCHEMA_NAME = @Name", Db.SystemConnectionString,
+                                                   New Dictionary(Of String, Object) From {{"@Name", "tst_new"}}))
     End Sub
 
     <Test>
