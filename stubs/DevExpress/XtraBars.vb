@@ -18,7 +18,17 @@ Namespace DevExpress.XtraBars
 
         Public ReadOnly Property ImageOptions As New ImageOptions(Sub(image) Me.Image = image)
         Public Property Id As Integer
-        Public Property Alignment As BarItemLinkAlignment
+        Private m_Alignment As BarItemLinkAlignment
+
+        Public Shadows Property Alignment As BarItemLinkAlignment
+            Get
+                Return m_Alignment
+            End Get
+            Set(ByVal value As BarItemLinkAlignment)
+                m_Alignment = value
+                MyBase.Alignment = If(value = BarItemLinkAlignment.Right, ToolStripItemAlignment.Right, ToolStripItemAlignment.Left)
+            End Set
+        End Property
         Public Property EditWidth As Integer
 
         Public Property Caption As String
