@@ -57,7 +57,6 @@ Namespace DevExpress.XtraLayout
 
         Private m_Visibility As LayoutVisibility = LayoutVisibility.Always
         Friend OwnerControl As LayoutControl
-        Friend Hidden As Boolean
 
         Public Property Name As String
         Public Property Text As String
@@ -86,11 +85,11 @@ Namespace DevExpress.XtraLayout
         End Property
 
         ''' <summary>
-        ''' True when the item shows at run time: not hidden, and shown with its groups.
+        ''' True when the item shows at run time: not one of the hidden items, and shown with its groups.
         ''' </summary>
         Public ReadOnly Property Visible As Boolean
             Get
-                Return Not Hidden AndAlso (Visibility = LayoutVisibility.Always OrElse Visibility = LayoutVisibility.OnlyInRuntime) AndAlso (Parent Is Nothing OrElse Parent.Visible)
+                Return Not (OwnerControl IsNot Nothing AndAlso OwnerControl.HiddenItems.Contains(Me)) AndAlso (Visibility = LayoutVisibility.Always OrElse Visibility = LayoutVisibility.OnlyInRuntime) AndAlso (Parent Is Nothing OrElse Parent.Visible)
             End Get
         End Property
 
@@ -142,11 +141,7 @@ Namespace DevExpress.XtraLayout
 
         Private m_Root As LayoutControlGroup
 
-        Public ReadOnly Property HiddenItems As New LayoutItemCollection(
-            Sub(item)
-                item.OwnerControl = Me
-                item.Hidden = True
-            End Sub)
+        Public ReadOnly Property HiddenItems As New LayoutItemCollection(Sub(item) item.OwnerControl = Me)
         Public ReadOnly Property OptionsCustomizationForm As New OptionsCustomizationForm
         Public ReadOnly Property OptionsView As New OptionsView
 
