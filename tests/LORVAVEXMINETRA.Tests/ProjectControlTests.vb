@@ -36,9 +36,18 @@ Public Class ProjectControlTests
     End Sub
 
     <Test>
-    Public Sub LoadFillsTheSqlExpressLogin()
-        Assert.AreEqual({".\SQLEXPRESS", "sa", "<SA_PASSWORD>", ""},
+    Public Sub LoadFillsTheSqlExpressLoginUnlessItBindsAProject()
+        ' The password is the setting SqlExpressSaPassword of App.config.
+        Assert.AreEqual({".\SQLEXPRESS", "sa", "Sa-Test-1", ""},
                         {Unit.ServerTextEdit.Text, Unit.UserNameTextEdit.Text, Unit.PasswordTextEdit.Text, Unit.PassDatabaseTextEdit.Text})
+
+        Dim project As CLS_ProjectInfo = Db.NewProject()
+        Using bound As New UnitProjectXtraUserControl With {.LicenseInfo = Db.LicenseOf(project), .ProjectInfo = project}
+            Host.Controls.Add(bound)
+            Application.DoEvents()
+            Assert.AreEqual({"localhost", "minetra", "minetra", "tst_p"},
+                            {bound.ServerTextEdit.Text, bound.UserNameTextEdit.Text, bound.PasswordTextEdit.Text, bound.PassDatabaseTextEdit.Text})
+        End Using
     End Sub
 
     <Test>
@@ -77,14 +86,16 @@ Public Class ProjectControlTests
     End Sub
 
     <Test>
-    Public Sub CreateProjectReportsTheLicenceRefusalAndCreatesNothing()
+    Public Sub CreateProjectChecksTheFieldsThenReportsTheLicenceRefusalAndCreatesNothing()
         Db.Exec("DROP DATABASE IF EXISTS tst_new")
-        Unit.ProjectInfo = Db.NewProject()
         FillNewProject("tst_new")
         Unit.CreateDatabases = True
 
+        ' No project set yet, and its eBook database is still to be created.
         StringAssert.Contains("rechazó la solicitud RegisterProject", Assert.Throws(Of Exception)(Sub() Unit.CreateProject()).Message)
+        ' A stored project that can't connect does not count: the fields do.
         Unit.ProjectInfo = Db.NewProject()
+        Unit.ProjectInfo.EbookPassword = "wrong"
         Unit.LicenseServiceProxy.Address = "http://localhost:1/"
         StringAssert.StartsWith("No fue posible comunicarse con el servicio de licencias", Assert.Throws(Of Exception)(Sub() Unit.CreateProject()).Message)
         Assert.AreEqual(0, SqlHelper.ExecuteScalar("SELECT COUNT(*) FROM INFORMATION_SCHEMA.SCHEMATA WHERE SCHEMA_NAME = @Name", Db.SystemConnectionString,
@@ -137,6 +148,10 @@ Public Class ProjectControlTests
                 Assert.IsNull(Unit.DownLoadSqlExpress())
                 StringAssert.Contains("desea que lo descargemos e instalemos", boxes.Texts.Single())
             End Using
+            ' The search fails: the error reaches the caller and the wait form closes.
+            Environment.SetEnvironmentVariable("SMO_SERVER_PORTS", "x")
+            Assert.Throws(Of Exception)(Sub() Unit.DownLoadSqlExpress())
+            Assert.IsFalse(Application.OpenForms.Cast(Of Form)().Any(Function(f) f.GetType().Name = "WaitForm1"))
         Finally
             Environment.SetEnvironmentVariable("SMO_SERVER_PORTS", Nothing)
         End Try

@@ -99,9 +99,8 @@ Public Class UnifyDialogTests
         Open(project)
         StringAssert.EndsWith("No especificó el nombre del proyecto.", Unify(DialogResult.Yes).Last())
 
-        project = Db.NewProject()
-        project.EbookPassword = "wrong"
-        Open(project)
+        Open(Db.NewProject())
+        Unit.PasswordTextEdit.Text = "wrong"
         StringAssert.Contains("No fue posible conectarse a la base de datos destino Ebook [tst_e]", Unify(DialogResult.Yes).Last())
 
         Open(Db.NewProject())
@@ -122,7 +121,7 @@ Public Class UnifyDialogTests
     <Test>
     Public Sub ValidateActualConfigurationChecksTheFieldsTheLicenceAndTheConnection()
         Dim project As CLS_ProjectInfo = Db.NewProject()
-        project.EbookUser = ""
+        project.PasswordUser = ""
         Open(project)
 
         ' An empty user connects with Windows authentication, as the OS user.
@@ -133,7 +132,7 @@ Public Class UnifyDialogTests
         Unit.LicenseInfo.SerialKey = ""
         Assert.AreEqual("No se ha especificado la información de la licencia.", Assert.Throws(Of Exception)(Sub() Unit.ValidateActualConfiguration()).Message)
         Unit.LicenseInfo.SerialKey = "ABCD-1234"
-        project.EbookDatabase = ""
+        Unit.eBookDatabaseTextEdit.Text = ""
         StringAssert.Contains("incompleta", Assert.Throws(Of Exception)(Sub() Unit.ValidateActualConfiguration()).Message)
     End Sub
 

@@ -103,13 +103,14 @@ Public Class UnitProjectXtraUserControl
     Private Sub CreateProjectXtraUserControl_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         LicenseBAL = New CLS_License
         ProjectBAL = New CLS_Project
+        Dim bBound As Boolean = False
         If Not Me.LicenseInfo Is Nothing Then
             If Not String.IsNullOrEmpty(Me.LicenseInfo.SerialKey) Then
-                BindControls()
+                bBound = BindControls()
             End If
         End If
 
-        GetSQLExpressConnectionInfo()
+        If Not bBound Then GetSQLExpressConnectionInfo()
         If Me.ProjectNameTextEdit.Visible Then
             Me.ProjectNameTextEdit.Focus()
         Else
@@ -240,7 +241,7 @@ Public Class UnitProjectXtraUserControl
     Public Function GetSQLExpressConnectionInfo() As Boolean
         Me.ServerTextEdit.Text = ".\SQLEXPRESS"
         Me.UserNameTextEdit.Text = "sa"
-        Me.PasswordTextEdit.Text = "<SA_PASSWORD>"
+        Me.PasswordTextEdit.Text = System.Configuration.ConfigurationManager.AppSettings("SqlExpressSaPassword")
         Return True
     End Function
 
@@ -285,14 +286,10 @@ Public Class UnitProjectXtraUserControl
         If Me.LicenseInfo Is Nothing OrElse String.IsNullOrEmpty(Me.LicenseInfo.SerialKey) Then
             Throw New Exception("No se ha especificado la información de la licencia.")
         End If
-        If Me.ProjectInfo Is Nothing Then
-            Throw New Exception("No se ha proporcionado la información del proyecto a unificar (ProjectInfo).")
-        End If
-
-        Dim ebookServer As String = ProjectInfo.EbookServer
-        Dim ebookUser As String = ProjectInfo.EbookUser
-        Dim ebookPassword As String = ProjectInfo.EbookPassword
-        Dim ebookDatabase As String = ProjectInfo.EbookDatabase
+        Dim ebookServer As String = Me.ServerTextEdit.Text.Trim
+        Dim ebookUser As String = Me.UserNameTextEdit.Text.Trim
+        Dim ebookPassword As String = Me.PasswordTextEdit.Text.Trim
+        Dim ebookDatabase As String = Me.eBookDatabaseTextEdit.Text.Trim
 
         Dim useWindowsAuth As Boolean = String.IsNullOrEmpty(ebookUser)
 
@@ -302,10 +299,11 @@ Public Class UnitProjectXtraUserControl
 
         Dim canConnectToTargetEbook As Boolean = False
         Try
+            ' A database that is still to be created is checked by its server alone.
             If useWindowsAuth Then
-                canConnectToTargetEbook = LORVAVEX.PROCNASA.DataAccess.SqlHelper.VerifyDatabaseConnectionWithWindowsAuth(ebookServer, ebookDatabase)
+                canConnectToTargetEbook = LORVAVEX.PROCNASA.DataAccess.SqlHelper.VerifyDatabaseConnectionWithWindowsAuth(ebookServer, If(Me.CreateeBookDatabaseCheckEdit.Checked, "", ebookDatabase))
             Else
-                canConnectToTargetEbook = LORVAVEX.PROCNASA.DataAccess.SqlHelper.VerifyDatabaseConnection(ebookServer, ebookUser, ebookPassword, ebookDatabase)
+                canConnectToTargetEbook = LORVAVEX.PROCNASA.DataAccess.SqlHelper.VerifyDatabaseConnection(ebookServer, ebookUser, ebookPassword, If(Me.CreateeBookDatabaseCheckEdit.Checked, "", ebookDatabase))
             End If
 
             If Not canConnectToTargetEbook Then
@@ -523,6 +521,7 @@ Public Class UnitProjectXtraUserControl
             Return Nothing
         Catch ex As Exception
             Dim messaje = ex.Message
+            Me.SplashScreenManager1.CloseWaitForm()
             Console.WriteLine(String.Format("Error en DownLoadSqlExpress:{0}{1}", vbCrLf, messaje))
             Throw New Exception(messaje)
         End Try
@@ -566,22 +565,23 @@ Public Class UnitProjectXtraUserControl
     Private Sub InstalSql(ByVal SQlName As String)
         Try
             Me.SetProgresDescription("Instalando SQL....")
-            Dim pinstalador As Process = New Process()
-            Dim psinfo = New ProcessStartInfo()
-            Dim path As String = String.Format("{0}\{1}", Application.StartupPath, SQlName)
-            Dim arguments As String = Me.GetArguments(SQlName)
-            psinfo.FileName = path
-            psinfo.Arguments = arguments
-            psinfo.UseShellExecute = False
-            pinstalador.StartInfo = psinfo
-            pinstalador.Start()
-            pinstalador.WaitForExit()
+            Using pinstalador As Process = New Process()
+                Dim psinfo = New ProcessStartInfo()
+                Dim path As String = String.Format("{0}\{1}", Application.StartupPath, SQlName)
+                Dim arguments As String = Me.GetArguments(SQlName)
+                psinfo.FileName = path
+                psinfo.Arguments = arguments
+                psinfo.UseShellExecute = False
+                pinstalador.StartInfo = psinfo
+                pinstalador.Start()
+                pinstalador.WaitForExit()
+            End Using
         Catch ex As Exception
             Throw New Exception(String.Format("Error en InstalSql: {0}", ex.Message))
         End Try
     End Sub
     Private Function GetArguments(ByVal SQlName As String) As String
-        Dim arguments As String = String.Format("{0} /QS /ACTION=Install /FEATURES=SQLEngine /SECURITYMODE=SQL /SAPWD=""<SA_PASSWORD>"" /INSTANCENAME=SQLExpress /SQLSVCACCOUNT=""NT AUTHORITY\SYSTEM"" ", SQlName)
+        Dim arguments As String = String.Format("{0} /QS /ACTION=Install /FEATURES=SQLEngine /SECURITYMODE=SQL /SAPWD=""{1}"" /INSTANCENAME=SQLExpress /SQLSVCACCOUNT=""NT AUTHORITY\SYSTEM"" ", SQlName, System.Configuration.ConfigurationManager.AppSettings("SqlExpressSaPassword"))
         arguments += "/SQLSYSADMINACCOUNTS=""BUILTIN\ADMINISTRATORS"" /AGTSVCACCOUNT=""NT AUTHORITY\Network Service"" /IACCEPTSQLSERVERLICENSETERMS "
         Return arguments
     End Function
@@ -611,11 +611,12 @@ Public Class UnitProjectXtraUserControl
                     Me.InstalSql(SqlName)
                 Else
 
-                    Dim client As New System.Net.WebClient()
-                    SplashScreenManager1.SetWaitFormCaption("Descargando sql...")
-                    Me.SetProgresDescription(String.Format("Descargando sql {0}", SqlName))
-                    client.DownloadFile(DownloadSQlDirection, path)
-                    Me.InstalSql(SqlName)
+                    Using client As New System.Net.WebClient()
+                        SplashScreenManager1.SetWaitFormCaption("Descargando sql...")
+                        Me.SetProgresDescription(String.Format("Descargando sql {0}", SqlName))
+                        client.DownloadFile(DownloadSQlDirection, path)
+                        Me.InstalSql(SqlName)
+                    End Using
 
                 End If
                 RaiseEvent ActionComplited(Me, New EventArgs())
