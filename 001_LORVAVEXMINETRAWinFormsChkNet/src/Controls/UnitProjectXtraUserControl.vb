@@ -300,10 +300,11 @@ Public Class UnitProjectXtraUserControl
         Dim canConnectToTargetEbook As Boolean = False
         Try
             ' A database that is still to be created is checked by its server alone.
+            Dim checkedDatabase As String = If(Me.CreateeBookDatabaseCheckEdit.Checked, "", ebookDatabase)
             If useWindowsAuth Then
-                canConnectToTargetEbook = LORVAVEX.PROCNASA.DataAccess.SqlHelper.VerifyDatabaseConnectionWithWindowsAuth(ebookServer, If(Me.CreateeBookDatabaseCheckEdit.Checked, "", ebookDatabase))
+                canConnectToTargetEbook = LORVAVEX.PROCNASA.DataAccess.SqlHelper.VerifyDatabaseConnectionWithWindowsAuth(ebookServer, checkedDatabase)
             Else
-                canConnectToTargetEbook = LORVAVEX.PROCNASA.DataAccess.SqlHelper.VerifyDatabaseConnection(ebookServer, ebookUser, ebookPassword, If(Me.CreateeBookDatabaseCheckEdit.Checked, "", ebookDatabase))
+                canConnectToTargetEbook = LORVAVEX.PROCNASA.DataAccess.SqlHelper.VerifyDatabaseConnection(ebookServer, ebookUser, ebookPassword, checkedDatabase)
             End If
 
             If Not canConnectToTargetEbook Then

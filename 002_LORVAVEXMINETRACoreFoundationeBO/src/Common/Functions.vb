@@ -1,12 +1,10 @@
-Imports LORVAVEX.PROCNASA
 Imports LORVAVEX.PROCNASA.DataAccess
 
 Namespace Global.LORVAVEX.MINETRA.CoreFoundation.Common.DataLayer
 
     ''' <summary>
     ''' Writes rows of a book (a table whose key is the auto number NUM_DOC). Values are sent as
-    ''' parameters of their field type. A connection string of Nothing means the system database
-    ''' of GLOBAL.CONFIG.
+    ''' parameters of their field type.
     ''' </summary>
     Public Module Functions
 
@@ -18,7 +16,7 @@ Namespace Global.LORVAVEX.MINETRA.CoreFoundation.Common.DataLayer
             Dim strQuery As String = String.Format("INSERT INTO {0} ({1}) VALUES ({2}); SELECT LAST_INSERT_ID();", Book,
                                                    String.Join(", ", Values.Select(Function(v) v.FieldName)),
                                                    String.Join(", ", parameters.Keys))
-            Return CInt(SqlHelper.ExecuteScalar(strQuery, If(ConnectionString, [GLOBAL].CONFIG.SystemConnectionString), parameters))
+            Return CInt(SqlHelper.ExecuteScalar(strQuery, ConnectionString, parameters))
         End Function
 
         ''' <summary>
@@ -29,7 +27,7 @@ Namespace Global.LORVAVEX.MINETRA.CoreFoundation.Common.DataLayer
             Dim strQuery As String = String.Format("UPDATE {0} SET {1} WHERE NUM_DOC = @Id", Book,
                                                    String.Join(", ", Values.Select(Function(v, i) String.Format("{0} = @p{1}", v.FieldName, i))))
             parameters.Add("@Id", Id)
-            Return SqlHelper.ExecuteNonQuery(strQuery, If(ConnectionString, [GLOBAL].CONFIG.SystemConnectionString), parameters)
+            Return SqlHelper.ExecuteNonQuery(strQuery, ConnectionString, parameters)
         End Function
 
         Private Function GetParameters(ByVal Values As List(Of CLS_FieldValues)) As Dictionary(Of String, Object)
