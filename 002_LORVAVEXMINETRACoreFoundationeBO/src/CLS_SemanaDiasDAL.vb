@@ -128,7 +128,7 @@ Public Class CLS_SemanaDiasDAL
             Dim table As DataTable = GetSimpleDatatableBy(ObjInfo)
             Dim objList As List(Of CLS_SemanaDiasInfo) = New List(Of CLS_SemanaDiasInfo)
             ' When nothing matches, the result is an empty list, never Nothing.
-            If ((Not (table) Is Nothing) AndAlso table.Rows.Count > 0) Then
+            If (table IsNot Nothing AndAlso table.Rows.Count > 0) Then
 
                 For Each row As DataRow In table.Rows
 

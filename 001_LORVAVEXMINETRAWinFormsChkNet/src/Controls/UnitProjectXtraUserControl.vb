@@ -100,7 +100,7 @@ Public Class UnitProjectXtraUserControl
     ''' <summary>
     ''' Se crean los objetos businesslayer requeridos por la forma
     ''' </summary>
-    Private Sub CreateProjectXtraUserControl_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub UnitProjectXtraUserControl_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         LicenseBAL = New CLS_License
         ProjectBAL = New CLS_Project
         Dim bBound As Boolean = False
@@ -128,17 +128,10 @@ Public Class UnitProjectXtraUserControl
         Try
             Dim iCount As Integer
             Dim sSuffix As String = ""
-            Dim aLicenseSerialKey() As Char
-            Dim vLicenseSerialKey As Integer
-            aLicenseSerialKey = LicenseSerialKey
-            For iCount = 0 To LicenseSerialKey.Length - 1
-                vLicenseSerialKey += Asc(aLicenseSerialKey(iCount))
-            Next
             Dim RndObj As New Random(Now.Millisecond)
             For iCount = 1 To 4
                 sSuffix = sSuffix & RndObj.Next(0, 10)
             Next
-            aLicenseSerialKey = LicenseSerialKey.ToCharArray(0, 4)
             Dim sPrefix As String = LicenseSerialKey.Substring(0, 4)
             Me.PassDatabaseTextEdit.Text = String.Format("dbP{0}{1}", sPrefix, sSuffix)
             Me.EstuderDatabaseTextEdit.Text = String.Format("dbS{0}{1}", sPrefix, sSuffix)
@@ -492,7 +485,7 @@ Public Class UnitProjectXtraUserControl
                 xFrmProgress.ProgressBarControl1.Properties.Maximum = 16
                 xFrmProgress.Show()
                 Application.DoEvents()
-                Counter = CInt(objProject.UnifyProject(LicenseInfo, SourceProjectInfo, ProjectInfo, LicenseServiceProxy, WindowsAuthCheckEdit.Checked, CreateEstuderDatabaseCheckEdit.Checked, CreatePassDatabaseCheckEdit.Checked))
+                Counter = objProject.UnifyProject(LicenseInfo, SourceProjectInfo, ProjectInfo, LicenseServiceProxy, WindowsAuthCheckEdit.Checked, CreateEstuderDatabaseCheckEdit.Checked, CreatePassDatabaseCheckEdit.Checked)
                 xFrmProgress.Close()
             End Using
         End If
@@ -538,19 +531,19 @@ Public Class UnitProjectXtraUserControl
         Try
 
             Dim downloadURL As Hashtable = New Hashtable()
-            Dim SQLNAme As String
+            Dim DownloadSQlDirection As String
             Dim SqlFileName As String
             'Verificação de Arquitetura
             SetProgresDescription("Comprobando la aquitectura del procesador...")
             If (Environment.Is64BitOperatingSystem = True) Then
-                SQLNAme = "https://downloads.vendor.example/Downloads/SQLEXPR_x64_ENU.exe"
+                DownloadSQlDirection = "https://downloads.vendor.example/Downloads/SQLEXPR_x64_ENU.exe"
                 SqlFileName = "SQLEXPR_x64_ENU.exe"
             Else
-                SQLNAme = "https://downloads.vendor.example/Downloads/SQLEXPR_x86_ENU.exe"
+                DownloadSQlDirection = "https://downloads.vendor.example/Downloads/SQLEXPR_x86_ENU.exe"
                 SqlFileName = "SQLEXPR_x86_ENU.exe"
             End If
-            downloadURL.Add("DownloadSQlDirection", String.Format("{0}", SQLNAme))
-            downloadURL.Add("SqlName", String.Format("{0}", SqlFileName))
+            downloadURL.Add("DownloadSQlDirection", DownloadSQlDirection)
+            downloadURL.Add("SqlName", SqlFileName)
             Return downloadURL
         Catch ex As Exception
             Throw New Exception(String.Format("Error en GetDownloadURl: {0}", ex.Message))
