@@ -31,5 +31,5 @@ GRANT ALL ON *.* TO '$OSUSER'@'localhost';
 GRANT ALL ON *.* TO '$OSUSER'@'127.0.0.1';
 CREATE DATABASE IF NOT EXISTS minetra;
 SQL
-mariadb --socket="$SOCK" -uroot minetra < "$ROOT/002_LORVAVEXMINETRACoreFoundationeBO/src/Schema.sql"
+mariadb --socket="$SOCK" -uroot minetra < "$ROOT/LORVAVEXMINETRACoreFoundationeBO/src/Schema.sql"
 echo "MariaDB ready on 127.0.0.1:${MINETRA_DB_PORT:-3306}"
